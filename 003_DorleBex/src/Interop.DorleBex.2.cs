@@ -152,6 +152,28 @@ namespace DorleBex {
             // The container must support IConnectionPointContainer, or this cast throws.
             this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
+        /// <summary>
+        /// Unadvises every sink still held and releases the connection point.
+        /// </summary>
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_ConnectionPoint != null)) {
+                    foreach (DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper in this.m_aEventSinkHelpers) {
+                        this.m_ConnectionPoint.Unadvise(@__eventSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.ComTypes.IConnectionPoint @connectionPoint = this.m_ConnectionPoint;
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(@connectionPoint);
+                }
+            }
+            catch (System.Exception) {
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
         public void Dispose() {
             this.Finalize();
             System.GC.SuppressFinalize(this);

@@ -131,6 +131,27 @@ namespace DorleBex
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(20)]
         public virtual extern int StoreImage2([In, MarshalAs(UnmanagedType.BStr)] string szImageStore, [In, MarshalAs(UnmanagedType.BStr)] string szFileFormat);
+        public virtual extern event _DDixeldEvents_ImageExistEventHandler ImageExist;
+        public virtual extern event _DDixeldEvents_DixleStatusEventHandler DixleStatus;
+    }
+
+    /// <summary>
+    /// The class interface of DixeldClass: the driver's methods and its events in one type.
+    /// </summary>
+    [ComImport, Guid("4E0228AC-3E5D-11D1-B0B2-006052024E07"), CoClass(typeof(DixeldClass))]
+    public interface Dixeld : _DDixeld, _DDixeldEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// The managed face of the event interface _DDixeldEvents; its provider advises a sink on the
+    /// driver's connection point for every handler added.
+    /// </summary>
+    [ComEventInterface(typeof(_DDixeldEvents), typeof(_DDixeldEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    public interface _DDixeldEvents_Event
+    {
+        event _DDixeldEvents_ImageExistEventHandler ImageExist;
+        event _DDixeldEvents_DixleStatusEventHandler DixleStatus;
     }
 
     /// <summary>
