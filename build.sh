@@ -9,7 +9,7 @@ packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages:
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 tests=(tests/bin/*/*Tests.dll)
 if [ -n "${DISPLAY:-}" ]; then
-	mono "$runner" "${tests[@]}" -parallel none
+	mono "$runner" "${tests[@]}" -parallel none -noshadow
 else
-	xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${tests[@]}" -parallel none
+	xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${tests[@]}" -parallel none -noshadow
 fi
