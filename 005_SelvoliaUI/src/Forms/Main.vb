@@ -321,7 +321,7 @@ Public Class Main
 
                     optJpeg.Checked = True
 
-                Case ImageFormat.Bitmap
+                Case ImageFormat.Bmp
 
                     optBmp.Checked = True
 
@@ -417,7 +417,7 @@ Public Class Main
 
                 Case optBmp.Checked
 
-                    .OutputFormat = ImageFormat.Bitmap
+                    .OutputFormat = ImageFormat.Bmp
 
             End Select
             ' As with the format, the depth is left as it was when neither option is checked.

@@ -10,13 +10,13 @@ Imports Selvolia.Base
 
 Namespace Forms
 Public Class PresetTest
-    Private mPreset As ImageProcessing.Preset
+    Private mPreset As Selvolia.Preset
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
-    Public Sub ShowTest(ByVal Preset As Selvolia.ImageProcessing.Preset)
+    Public Sub ShowTest(ByVal Preset As Selvolia.Preset)
         Me.Preset = Preset
         LoadLastBackupImages()
         ' Called directly so the size mode and anchors are applied before the images appear; index
@@ -29,11 +29,11 @@ Public Class PresetTest
         TestPreset()
     End Sub
 
-    Public Property Preset() As Selvolia.ImageProcessing.Preset
+    Public Property Preset() As Selvolia.Preset
         Get
             Return mPreset
         End Get
-        Set(ByVal value As Selvolia.ImageProcessing.Preset)
+        Set(ByVal value As Selvolia.Preset)
             mPreset = value
             TestPreset()
         End Set

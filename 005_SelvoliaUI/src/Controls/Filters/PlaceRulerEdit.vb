@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports System.Windows.Forms.Form
 Imports Selvolia.UI.Forms
 Imports Selvolia.Filters
-Imports Selvolia.ImageProcessing
+Imports RulerLocation = Selvolia.ImageProcessing.RulerLocation
 Imports Selvolia.IO
 Imports Selvolia.UI.Controls.Preview
 Imports DevExpress.XtraEditors

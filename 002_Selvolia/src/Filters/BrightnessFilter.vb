@@ -1,0 +1,19 @@
+Namespace Filters
+''' <summary>
+''' Amount runs from -100 to 100.
+''' </summary>
+<Serializable()> _
+Public Class BrightnessFilter
+    Inherits FilterBase
+
+    Public Amount As Integer
+
+    Public Sub New(Optional ByVal Amount As Integer = 20)
+        Me.Amount = Amount
+    End Sub
+
+    Public Overrides Sub Apply(ByVal ImageProcessor As ImageProcessor)
+        ImageProcessor.ApplyFilter(New ImageProcessing.BrightnessFilter With {.Level = Amount})
+    End Sub
+End Class
+End Namespace
