@@ -58,15 +58,21 @@ Public Class ImageProcessor
                 Return False
         End Select
 
+        ' Saved through a file stream, which takes the path as the other file calls do (GDI+ under
+        ' Mono would keep a backslash as part of the name).
         Try
             Select Case Format
                 Case ImageFormat.Bmp
-                    Output.Save(FileName, Imaging.ImageFormat.Bmp)
+                    Using Stream As New IO.FileStream(FileName, IO.FileMode.Create)
+                        Output.Save(Stream, Imaging.ImageFormat.Bmp)
+                    End Using
                 Case ImageFormat.Jpeg
                     Dim Codec As ImageCodecInfo = Array.Find(ImageCodecInfo.GetImageEncoders, Function(c) c.FormatID = Imaging.ImageFormat.Jpeg.Guid)
                     Dim Parameters As New EncoderParameters(1)
                     Parameters.Param(0) = New EncoderParameter(Encoder.Quality, CLng(Quality))
-                    Output.Save(FileName, Codec, Parameters)
+                    Using Stream As New IO.FileStream(FileName, IO.FileMode.Create)
+                        Output.Save(Stream, Codec, Parameters)
+                    End Using
                 Case Else
                     Return False
             End Select
