@@ -39,11 +39,11 @@ Public Class ApplicationContext
             .SkinName = "Blue"
         End With
 
-        My.Forms.Main.Show()
+        UI.My.Forms.Main.Show()
         AddHandler Application.ApplicationExit, AddressOf OnApplicationExit
         ' No MainForm is given to this context, so without this handler, closing the window would
         ' leave the message loop running.
-        AddHandler My.Forms.Main.FormClosed, AddressOf OnMainFormWasClosed
+        AddHandler UI.My.Forms.Main.FormClosed, AddressOf OnMainFormWasClosed
     End Sub
 
 #End Region
