@@ -25,14 +25,20 @@ Public NotInheritable Class ImagesHelper
     ''' The extension chooses the format: .bmp, .png, and JPEG for any other.
     ''' </summary>
     Public Shared Sub SaveImage(ByVal Image As Image, ByVal FileName As String)
+        Dim Format As Imaging.ImageFormat
         Select Case Path.GetExtension(FileName).ToLower
             Case ".bmp"
-                Image.Save(FileName, Imaging.ImageFormat.Bmp)
+                Format = Imaging.ImageFormat.Bmp
             Case ".png"
-                Image.Save(FileName, Imaging.ImageFormat.Png)
+                Format = Imaging.ImageFormat.Png
             Case Else
-                Image.Save(FileName, Imaging.ImageFormat.Jpeg)
+                Format = Imaging.ImageFormat.Jpeg
         End Select
+        ' Saved through a file stream, which takes the path as the other file calls do (GDI+ under
+        ' Mono would keep a backslash as part of the name).
+        Using Stream As New FileStream(FileName, FileMode.Create)
+            Image.Save(Stream, Format)
+        End Using
     End Sub
 
     ''' <summary>

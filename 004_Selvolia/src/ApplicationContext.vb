@@ -21,6 +21,7 @@ Public Class ApplicationContext
 	Private Pending As New Dictionary(Of String, Date)
 	Private TrayIcon As NotifyIcon
 	Private Dixel As DorleBex._DDixeld
+	Private Agent As PatientsAgent
 #End Region
 
 	Public Sub New()
@@ -49,6 +50,9 @@ Public Class ApplicationContext
 		TrayIcon = New NotifyIcon With {.Icon = SystemIcons.Application, .Text = "Selvolia", .ContextMenuStrip = New ContextMenuStrip}
 		If App.PatientsMode Then
 			' Patients mode: the PatientsAgent and the tray item that shows its patients list.
+			Agent = New PatientsAgent
+			TrayIcon.ContextMenuStrip.Items.Add("Patients", Nothing, Sub() PatientsAgent.ShowPatientsList())
+			PatientsAgent.ShowPatientsList()
 		End If
 		TrayIcon.ContextMenuStrip.Items.Add("Exit", Nothing, Sub() ExitThread())
 		TrayIcon.Visible = True

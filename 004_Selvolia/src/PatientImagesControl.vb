@@ -401,7 +401,8 @@ Public Class PatientImagesControl
     Try
       ' The constructor throws when the folder does not exist. The Catch lets a patient with no
       ' image folder still load, but without watching.
-      Dim watcher As New FileSystemWatcher(Folder)
+      ' The watcher takes the folder with the system's separators.
+      Dim watcher As New FileSystemWatcher(Folder.Replace("\"c, Path.DirectorySeparatorChar))
       ' FileName raises Created for new captures. LastWrite raises Changed while a file is still
       ' being written.
       watcher.NotifyFilter = (IO.NotifyFilters.FileName Or IO.NotifyFilters.LastWrite)
@@ -488,6 +489,9 @@ Public Class PatientImagesControl
     ' The image list and the items are cleared together because each item's ImageIndex is the
     ' image list count minus one at the time it was added.
     Me.thumbnailImages.Images.Clear()
+    ' LoadThumbnail disposes each thumbnail once added; the image list keeps its own copy only
+    ' when its handle exists.
+    Dim thumbnailImagesHandle As IntPtr = Me.thumbnailImages.Handle
     Me.ThumbnailsListView.Items.Clear()
     For Each fileInfo As FileInfo In PatientImages
       LoadThumbnail(fileInfo, False)

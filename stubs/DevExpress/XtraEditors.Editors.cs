@@ -74,6 +74,24 @@ namespace DevExpress.XtraEditors {
 		protected virtual void OnEditValueChanged() {
 			ShowEditValue();
 			EditValueChanged?.Invoke(this, EventArgs.Empty);
+			WriteBindings();
+		}
+
+		/// <summary>
+		/// A new value goes into the row the editor is bound to at once, so the row holds it when
+		/// the caller ends the edit (Mono's CurrencyManager.EndCurrentEdit does not read the bound
+		/// controls). The row's own value, shown by the binding, is not written back.
+		/// </summary>
+		private void WriteBindings() {
+			foreach (Binding binding in DataBindings) {
+				BindingManagerBase rows = binding.BindingManagerBase;
+				if (binding.PropertyName == "EditValue" && rows != null && rows.Count > 0) {
+					object value = rows.GetItemProperties().Find(binding.BindingMemberInfo.BindingField, true)?.GetValue(rows.Current);
+					if (!Equals(value is DBNull ? null : value, mEditValue)) {
+						binding.WriteValue();
+					}
+				}
+			}
 		}
 
 		/// <summary>

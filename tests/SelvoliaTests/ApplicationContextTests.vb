@@ -54,7 +54,7 @@ Public Class ApplicationContextTests
         End Try
     End Sub
 
-    Private Shared Function WaitFor(ByVal Condition As Func(Of Boolean)) As Boolean
+    Friend Shared Function WaitFor(ByVal Condition As Func(Of Boolean)) As Boolean
         Dim Limit As Date = Now.AddSeconds(15)
         Do Until Condition() OrElse Now > Limit
             Application.DoEvents()

@@ -393,7 +393,7 @@ Partial Public Class PatientsList
     End Sub
 
     Private Sub SavePatients()
-        Dim transaction As OleDbTransaction = Nothing
+        Dim transaction As Mono.Data.Sqlite.SqliteTransaction = Nothing
         Try
             ' Pending edits in the bound editors are pushed into the current row first; otherwise
             ' the value still being typed is not saved.
@@ -555,7 +555,8 @@ Partial Public Class PatientsList
         Try
             ' Each patient's images live in OutputFolder\PatientNumber, so that folder name
             ' follows the number, not PatientID. The folder is created here if it is missing.
-            Dim patientImagesFolder = Path.Combine(App.Configuration.General.OutputFolder, patient.PatientNumber)
+            ' The watcher takes the folder with the system's separators.
+            Dim patientImagesFolder = Path.Combine(App.Configuration.General.OutputFolder, patient.PatientNumber).Replace("\"c, Path.DirectorySeparatorChar)
 
             If Not Directory.Exists(patientImagesFolder) Then
                 Directory.CreateDirectory(patientImagesFolder)
