@@ -32,7 +32,9 @@ Public Class ImageProcessor
     ''' </summary>
     Public Function LoadImage(ByVal FileName As String) As Boolean
         Try
-            Bitmap = ToRgb24(ImagesHelper.GetImageFromFile(FileName))
+            Using Source As Image = ImagesHelper.GetImageFromFile(FileName)
+                Bitmap = ToRgb24(Source)
+            End Using
             Return True
         Catch
             Return False
