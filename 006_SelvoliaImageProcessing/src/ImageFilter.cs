@@ -38,8 +38,7 @@ namespace Selvolia.ImageProcessing {
 			return result;
 		}
 		/// <summary>
-		/// The 16-bit source is read with a row stride of Width, not 2 * Width as in ToBitmapData
-		/// below, so the two overloads take their rows from different offsets in the same buffer.
+		/// The 16-bit source holds packed rows, 2 * Width bytes long, as ToBitmapData below reads them.
 		/// </summary>
 		public static GrayscaleImage ToGrayscaleImage(byte[] source, BitmapData dest) {
 			GrayscaleImage result = new GrayscaleImage(dest.Width, dest.Height, dest.Stride, dest.Scan0);
@@ -47,7 +46,7 @@ namespace Selvolia.ImageProcessing {
 				// Pinning keeps the managed array from moving while native code reads it; the
 				// pointer is invalid once the block ends.
 				fixed (byte* p = source) {
-					RunGrayscale16ToGrayscale8Filter((IntPtr)p, result.Data, dest.Width, dest.Height, dest.Width, dest.Stride);
+					RunGrayscale16ToGrayscale8Filter((IntPtr)p, result.Data, dest.Width, dest.Height, 2 * dest.Width, dest.Stride);
 				}
 			}
 			return result;
@@ -68,13 +67,13 @@ namespace Selvolia.ImageProcessing {
 		}
 		/// <summary>
 		/// The output is packed with no padding: a 100 x 50 image gives 2 * 50 * 100 = 10000 bytes.
-		/// The source's own Stride is not used; its rows are read Width bytes apart.
+		/// The source's rows are read Stride bytes apart.
 		/// </summary>
 		public static byte[] ToGrayscale16Image(GrayscaleImage source) {
 			byte[] result = new byte[2 * source.Height * source.Width];
 			unsafe {
 				fixed (byte* p = result) {
-					RunGrayscale8ToGrayscale16Filter(source.Data, (IntPtr)p, source.Width, source.Height, source.Width, 2 * source.Width);
+					RunGrayscale8ToGrayscale16Filter(source.Data, (IntPtr)p, source.Width, source.Height, source.Stride, 2 * source.Width);
 				}
 			}
 			return result;

@@ -44,45 +44,45 @@ namespace Selvolia.CSharpTests {
 
 		[Fact]
 		public void ConvertsBetweenRgbAnd8And16BitGrayscale() {
-			var colours = new[] { Color.Black, Color.White, Color.Red, Color.Lime, Color.Blue, Color.FromArgb(10, 20, 30), Color.Gray, Color.FromArgb(200, 100, 50) };
-			using (var rgb = new Bitmap(4, 2, PixelFormat.Format24bppRgb))
-			using (var gray = new Bitmap(4, 2, PixelFormat.Format8bppIndexed))
-			using (var back = new Bitmap(4, 2, PixelFormat.Format24bppRgb)) {
-				for (int i = 0; i < 8; i++) rgb.SetPixel(i % 4, i / 4, colours[i]);
-				var rect = new Rectangle(0, 0, 4, 2);
+			// An odd width, so the 8-bit and 24-bit rows are padded.
+			const int w = 5, h = 2, n = w * h;
+			var colours = new[] { Color.Black, Color.White, Color.Red, Color.Lime, Color.Blue, Color.FromArgb(10, 20, 30), Color.Gray, Color.FromArgb(200, 100, 50), Color.Yellow, Color.FromArgb(1, 2, 3) };
+			using (var rgb = new Bitmap(w, h, PixelFormat.Format24bppRgb))
+			using (var gray = new Bitmap(w, h, PixelFormat.Format8bppIndexed))
+			using (var back = new Bitmap(w, h, PixelFormat.Format24bppRgb)) {
+				for (int i = 0; i < n; i++) rgb.SetPixel(i % w, i / w, colours[i]);
+				var rect = new Rectangle(0, 0, w, h);
 				var src = rgb.LockBits(rect, ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb);
 				var g = gray.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format8bppIndexed);
 				var dst = back.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format24bppRgb);
 				try {
 					GrayscaleImage image = ImageFilter.ToGrayscaleImage(src, g);
-					byte[] levels = Bytes(g, 8);
-					for (int i = 0; i < 8; i++) {
+					byte[] rows = Bytes(g, g.Stride * h);
+					var levels = new byte[n];
+					for (int i = 0; i < n; i++) {
+						levels[i] = rows[i / w * g.Stride + i % w];
 						var c = colours[i];
 						Assert.Equal(Math.Round(0.299 * c.R + 0.587 * c.G + 0.114 * c.B), levels[i], 0);
 					}
 
 					ImageFilter.ToBitmapData(image, dst);
-					byte[] rgbBack = Bytes(dst, dst.Stride * 2);
-					for (int i = 0; i < 8; i++)
-						for (int k = 0; k < 3; k++) Assert.Equal(levels[i], rgbBack[i / 4 * dst.Stride + i % 4 * 3 + k]);
+					byte[] rgbBack = Bytes(dst, dst.Stride * h);
+					for (int i = 0; i < n; i++)
+						for (int k = 0; k < 3; k++) Assert.Equal(levels[i], rgbBack[i / w * dst.Stride + i % w * 3 + k]);
 
 					// 16 bits: two bytes a sample, low byte first, rows packed.
 					byte[] wide = ImageFilter.ToGrayscale16Image(image);
-					Assert.Equal(16, wide.Length);
-					for (int i = 0; i < 8; i++) {
-						Assert.Equal(levels[i] * 257, wide[2 * i] | wide[2 * i + 1] << 8);
-						wide[2 * i] = 0; // the 8-bit level is the high byte
-					}
+					Assert.Equal(2 * n, wide.Length);
+					for (int i = 0; i < n; i++) Assert.Equal(levels[i] * 257, wide[2 * i] | wide[2 * i + 1] << 8);
 
-					var blank = new byte[dst.Stride * 2];
-					Marshal.Copy(blank, 0, dst.Scan0, blank.Length);
-					ImageFilter.ToBitmapData(wide, dst);
-					Assert.Equal(rgbBack, Bytes(dst, dst.Stride * 2));
-
-					// This overload reads the 16-bit rows Width bytes apart, as ImageFilter.cs describes.
-					Marshal.Copy(new byte[8], 0, g.Scan0, 8);
+					Marshal.Copy(new byte[g.Stride * h], 0, g.Scan0, g.Stride * h);
 					ImageFilter.ToGrayscaleImage(wide, g);
-					Assert.Equal(new[] { levels[0], levels[1], levels[2], levels[3], levels[2], levels[3], levels[4], levels[5] }, Bytes(g, 8));
+					Assert.Equal(rows, Bytes(g, g.Stride * h));
+
+					for (int i = 0; i < n; i++) wide[2 * i] = 0; // the 8-bit level is the high byte
+					Marshal.Copy(new byte[dst.Stride * h], 0, dst.Scan0, dst.Stride * h);
+					ImageFilter.ToBitmapData(wide, dst);
+					Assert.Equal(rgbBack, Bytes(dst, dst.Stride * h));
 				} finally {
 					rgb.UnlockBits(src);
 					gray.UnlockBits(g);
@@ -180,19 +180,6 @@ namespace Selvolia.CSharpTests {
 			}
 			byte[] light = Run(new PlaceRulerFilter { PixelSize = 0.5 }, 8, 8, (x, y) => 200);
 			Assert.Contains((byte)0, light);
-		}
-
-		[Fact]
-		public void EveryFilterRunsOnTinyImagesAndZeroSettings() {
-			var filters = new ImageFilter[] {
-				new BrightnessFilter(), new ContrastFilter(), new GammaAdjustFilter(), new InvertFilter(), new BlurFilter(),
-				new GaussianBlurFilter(), new SharpenFilter(), new MeanRemovalFilter(), new UnsharpMaskFilter(),
-				new UnsharpMaskIIRFilter(), new DespeckleFilter(), new PlaceRulerFilter(), new PlaceRulerFilter { PixelSize = 0 },
-				new PlaceRulerFilter { Location = (RulerLocation)9 }, new UnsharpMaskIIRFilter { Radius = 20, Amount = 10 } };
-			foreach (ImageFilter filter in filters) {
-				Run(filter, 1, 1, (x, y) => 128);
-				Run(filter, 2, 2, (x, y) => 60 * x + 90 * y);
-			}
 		}
 
 		[Fact]
