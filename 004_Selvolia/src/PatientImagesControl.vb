@@ -196,6 +196,7 @@ Public Class PatientImagesControl
       filteredFileInfo.Delete()
       ' The filtered copy is gone, so this reloads the original and the sliders return to 0.
       Me.SelectImage(Me.SelectedImageFileName)
+      Me.ReloadThumbnail(Me.SelectedImageFileName)
     End If
   End Sub
 #End Region
@@ -244,8 +245,8 @@ Public Class PatientImagesControl
   End Sub
 
   Private Sub printDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-    ' The image is scaled to fit the printable area, and exactly one page is printed.
-    e.Graphics.DrawImage(PrintImage, ImagesHelper.FitRectangle(PrintImage, e.Graphics.VisibleClipBounds))
+    ' The image is scaled to fit the page's margins, and exactly one page is printed.
+    e.Graphics.DrawImage(PrintImage, ImagesHelper.FitRectangle(PrintImage, e.MarginBounds))
     e.HasMorePages = False
   End Sub
 #End Region
@@ -290,7 +291,7 @@ Public Class PatientImagesControl
             ' The watcher raises Created and then Changed for the same file, often more than once.
             ' This case-sensitive full-path check keeps a single thumbnail per file.
             For Each f As FileInfo In PatientImages
-              If f.FullName = fileName Then
+              If f.FullName = fileInfo.FullName Then
                 exists = True
                 Exit For
               End If

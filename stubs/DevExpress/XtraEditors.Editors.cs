@@ -80,7 +80,8 @@ namespace DevExpress.XtraEditors {
 		/// <summary>
 		/// A new value goes into the row the editor is bound to at once, so the row holds it when
 		/// the caller ends the edit (Mono's CurrencyManager.EndCurrentEdit does not read the bound
-		/// controls). The row's own value, shown by the binding, is not written back.
+		/// controls). The row's own value, shown by the binding, is not written back. A value the row
+		/// refuses (too long for its column, say) is dropped, and the row keeps its last good value.
 		/// </summary>
 		private void WriteBindings() {
 			foreach (Binding binding in DataBindings) {
@@ -88,7 +89,10 @@ namespace DevExpress.XtraEditors {
 				if (binding.PropertyName == "EditValue" && rows != null && rows.Count > 0) {
 					object value = rows.GetItemProperties().Find(binding.BindingMemberInfo.BindingField, true)?.GetValue(rows.Current);
 					if (!Equals(value is DBNull ? null : value, mEditValue)) {
-						binding.WriteValue();
+						try {
+							binding.WriteValue();
+						} catch (ArgumentException) {
+						}
 					}
 				}
 			}

@@ -110,9 +110,11 @@ Public Class PatientsTests
         Type("firstNameTextEdit", "Ana")
         Click("saveButton")
         Click("newPatientButton")
-        Type("firstNameTextEdit", "Ben")
+        ' The 51st character is more than the column takes: the row keeps the first 50.
+        Type("firstNameTextEdit", New String("B"c, 50))
+        Type("firstNameTextEdit", New String("B"c, 51))
         Click("saveButton")
-        Assert.Equal({"00001 Ana", "00002 Ben"}, Stored().Select(Function(p) p.PatientNumber & " " & p.FirstName))
+        Assert.Equal({"00001 Ana", "00002 " & New String("B"c, 50)}, Stored().Select(Function(p) p.PatientNumber & " " & p.FirstName))
 
         Dim Rows As DataGridView = Find(Of Control)(List, "gridControl").Controls.OfType(Of DataGridView).Single
         Rows.CurrentCell = Rows(0, 0)
@@ -212,11 +214,20 @@ Public Class PatientsTests
         Picture.ContextMenuStrip.Items("ZoomToolStripMenuItem").PerformClick()
         Assert.Equal(PictureBoxSizeMode.AutoSize, Picture.SizeMode)
 
+        Dim Thumbnail As Func(Of Integer) = Function() Level(Thumbnails.LargeImageList.Images(Thumbnails.Items(0).ImageIndex))
         Click("saveButton", Images)
         Assert.Equal(155, Level(ImagesHelper.GetImageFromFile(PatientFile("x_filtered.bmp"))))
+        Assert.Equal(155, Thumbnail())
+        ' A new image gets a thumbnail of its own; the saved copy and the images already shown get none.
+        Gray(50).Save(PatientFile("y.bmp"), Imaging.ImageFormat.Bmp)
+        Assert.True(ApplicationContextTests.WaitFor(Function() Thumbnails.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "y.bmp")))
+        Assert.Equal({"x.bmp", "y.bmp"}, Thumbnails.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+
+        Thumbnails.Items(0).Selected = True
         Click("undoButton", Images)
         Assert.False(File.Exists(PatientFile("x_filtered.bmp")))
         Assert.Equal(100, Level(Picture.Image))
+        Assert.Equal(100, Thumbnail())
     End Sub
 
     <Fact>

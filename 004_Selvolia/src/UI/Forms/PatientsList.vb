@@ -331,8 +331,8 @@ Partial Public Class PatientsList
     End Sub
 
     Private Sub printDocument_PrintPage(sender As Object, e As PrintPageEventArgs)
-        ' The image is scaled into the printable area and always prints on a single page.
-        e.Graphics.DrawImage(PrintImage, ImagesHelper.FitRectangle(PrintImage, e.Graphics.VisibleClipBounds))
+        ' The image is scaled into the page's margins and always prints on a single page.
+        e.Graphics.DrawImage(PrintImage, ImagesHelper.FitRectangle(PrintImage, e.MarginBounds))
         e.HasMorePages = False
     End Sub
 
