@@ -95,8 +95,6 @@ void RunContrastFilter(byte *src, int width, int height, int stride, int level) 
 /* A gamma above 1 lightens the mid-tones, below 1 darkens them. */
 void RunGammaAdjustFilter(byte *src, int width, int height, int stride, double level) {
 	byte table[256];
-	if (!(level > 0))
-		return;
 	for (int v = 0; v < 256; v++)
 		table[v] = to_byte(255.0 * pow(v / 255.0, 1.0 / level));
 	apply_table(src, width, height, stride, table);

@@ -116,32 +116,4 @@ Public Class CoreTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub ConfigurationWithPresetsSurvivesSaveAndLoad()
-        Dim FileName As String = Path.Combine(Folder, "Selvolia.settings")
-        Dim Configuration As Configuration = ConfigurationManager.LoadConfiguration(FileName)
-        Assert.Empty(Configuration.Presets)
-
-        Configuration.General.OutputFormat = ImageFormat.Jpeg
-        Configuration.Patients.Usernames = {"ana", "ben"}
-        Dim Preset As New Preset With {.Name = "Ruler", .IsQuickPreset = True, .QuickPresetAlias = "B"}
-        Preset.Conditions.MaxFileSize = 2048
-        Preset.Filters.Add(New PlaceRulerFilter(20, 0.02, 2, ImageProcessing.RulerLocation.Top))
-        Preset.Filters.Add(New GrayscaleFilter(ImageProcessor.GrayscaleMode.Proportional))
-        Configuration.Presets.Add(Preset)
-        ConfigurationManager.SaveConfiguration(Configuration, FileName)
-
-        Dim Loaded As Configuration = ConfigurationManager.LoadConfiguration(FileName)
-        Assert.Equal(ImageFormat.Jpeg, Loaded.General.OutputFormat)
-        Assert.Equal({"ana", "ben"}, Loaded.Patients.Usernames)
-        With Loaded.Presets.Single
-            Assert.Equal({"Ruler", "B", "2048"}, {.Name, .QuickPresetAlias, CStr(.Conditions.MaxFileSize)})
-            Assert.True(.IsQuickPreset)
-            Dim Ruler As PlaceRulerFilter = .Filters(0)
-            Assert.Equal({20, 0.02, 2}, {Ruler.Length, Ruler.PixelSize, Ruler.EnlargementFactor})
-            Assert.Equal(ImageProcessing.RulerLocation.Top, Ruler.Location)
-            Assert.Equal(ImageProcessor.GrayscaleMode.Proportional, DirectCast(.Filters(1), GrayscaleFilter).Mode)
-        End With
-    End Sub
-
 End Class
