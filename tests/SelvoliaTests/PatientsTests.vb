@@ -134,6 +134,25 @@ Public Class PatientsTests
     End Sub
 
     <Fact>
+    Public Sub LogoIsCentredUnderTheGridAndBottomAlignedWithTheDetails()
+        App.Configuration.Patients.ShowLogo = True
+        App.Configuration.Patients.LogoWidth = 200
+        App.Configuration.Patients.LogoHeight = 100
+        Dim LogoFile As String = Path.Combine(Path.GetDirectoryName(GetType(UI.Forms.PatientsList).Assembly.Location), "Logo.png")
+        Gray(0).Save(LogoFile, Imaging.ImageFormat.Png)
+        Try
+            ShowList()
+        Finally
+            File.Delete(LogoFile)
+        End Try
+        Dim Logo As Control = Find(Of Control)(List, "logoPictureBox")
+        Dim Grid As Control = Find(Of Control)(List, "gridControl")
+        Assert.True(Logo.Visible)
+        Assert.Equal(Find(Of Control)(List, "detailsGroupControl").Bottom, Logo.Bottom)
+        Assert.Equal(Grid.Left + Grid.Width \ 2, Logo.Left + Logo.Width \ 2)
+    End Sub
+
+    <Fact>
     Public Sub PatientInfoOpensTheExistingPatientOrCreatesANewOne()
         AddPatient("0002", "Bob")
         Dim InfoFile As String = Path.Combine(Application.StartupPath, "PatientInfo.xml")
