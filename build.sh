@@ -7,9 +7,13 @@ dotnet build Selvolia.sln
 export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-tests=(tests/bin/*/*Tests.dll)
-if [ -n "${DISPLAY:-}" ]; then
-	mono "$runner" "${tests[@]}" -parallel none -noshadow
-else
-	xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "${tests[@]}" -parallel none -noshadow
-fi
+# One run per test assembly: in a run of several, Mono's System.Drawing stops disposing images.
+status=0
+for tests in tests/bin/*/*Tests.dll; do
+	if [ -n "${DISPLAY:-}" ]; then
+		mono "$runner" "$tests" -parallel none -noshadow || status=1
+	else
+		xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$tests" -parallel none -noshadow || status=1
+	fi
+done
+exit $status

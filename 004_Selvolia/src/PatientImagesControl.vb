@@ -307,7 +307,10 @@ Public Class PatientImagesControl
               ' must be the last image acquired from capture device so,
               ' show this image in full screen as soon this image be loadet
               ' as thumbnail.
+              Dim itemsCount As Integer = Me.ThumbnailsListView.Items.Count
               LoadThumbnail(fileInfo, True)
+              ' A file still being written fails to load; it leaves the list, so a later event loads it.
+              If Me.ThumbnailsListView.Items.Count = itemsCount Then PatientImages.Remove(fileInfo)
             End If
           Next
         End If
@@ -328,6 +331,8 @@ Public Class PatientImagesControl
       Me.LastNameLabel.Text = .LastName
       If Not .IsBirthDateNull Then
         Me.BirthDateLabel.Text = .BirthDate
+      Else
+        Me.BirthDateLabel.Text = ""
       End If
 
     End With
@@ -398,7 +403,11 @@ Public Class PatientImagesControl
 #End Region
 
 #Region "Creating Images watcher"
+  ' The watcher of the shown patient's folder; the previous patient's is released.
+  Private ImagesWatcher As FileSystemWatcher
+
   Private Sub CreateImagesWatcher(ByVal Folder As String)
+    If ImagesWatcher IsNot Nothing Then ImagesWatcher.Dispose()
     Try
       ' The constructor throws when the folder does not exist. The Catch lets a patient with no
       ' image folder still load, but without watching.
@@ -412,6 +421,7 @@ Public Class PatientImagesControl
       AddHandler watcher.Created, AddressOf OnPatientImagesChanged
       AddHandler watcher.Changed, AddressOf OnPatientImagesChanged
       watcher.EnableRaisingEvents = True
+      ImagesWatcher = watcher
     Catch ex As Exception
       Exit Sub
     End Try
@@ -533,6 +543,10 @@ Public Class PatientImagesControl
       ' getting the original fileinfo
       Dim Item As ListViewItem = Me.ThumbnailsListView.Items.Add(fileInfo.Name, thumbnailImages.Images.Count - 1)
 
+      ' Add the file info data to the item tag properties this way
+      ' the item can remember the fileInfo of the image used
+      Item.Tag = fileInfo
+
       ' Select the current item
       ' This feature is wich is used for load a thumbnail and
       ' to display its image content as full image in pictureBox.
@@ -540,13 +554,10 @@ Public Class PatientImagesControl
       If SelectItem Then
         ' Setting the selected property of the current item to true
         ' then the SelectedIndexChanged wich is an event Handles 
-        ' the loding o the image in system pictureBox.
+        ' the loding o the image in system pictureBox, which reads the focused item.
+        Item.Focused = True
         Item.Selected = True
       End If
-
-      ' Add the file info data to the item tag properties this way
-      ' the item can remember the fileInfo of the image used
-      Item.Tag = fileInfo
 
     Catch ex As Exception
       ' A file that fails to load is reported and skipped, and the remaining thumbnails still
@@ -634,6 +645,7 @@ Public Class PatientImagesControl
 
     ' draw the image over the thumbnail
     g.DrawImage(image, destinationRectangle)
+    g.Dispose()
 
     Return thumbnail
   End Function
@@ -714,6 +726,7 @@ Public Class PatientImagesControl
 
     ' If not filter the FilteredImage will be the SelectedImage
     ' Wich is the original image
+    Dim previousFilteredImage As Image = Me.FilteredImage
     If preset.Filters.Count = 0 Then
       ' With no active filter, FilteredImage is the same object as SelectedImage, not a copy.
       Me.FilteredImage = Me.SelectedImage
@@ -724,6 +737,8 @@ Public Class PatientImagesControl
     End If
     ' Update the pictureBox with new filtered image
     Me.pictureBox.Image = Me.FilteredImage
+    ' The replaced filtered image is released, unless it is the selected image itself.
+    If previousFilteredImage IsNot Me.SelectedImage Then previousFilteredImage.Dispose()
   End Sub
 
 #End Region
@@ -733,10 +748,13 @@ Public Class PatientImagesControl
   Private Sub ApplyPreset(ByVal quickPresetAlias As String)
     ' Get the preset usingits alias
     Dim preset As Preset = GetPresetByAlias(quickPresetAlias)
+    Dim previousFilteredImage As Image = Me.FilteredImage
     ' Apply the give preset to the givven image and make de reult
     Me.FilteredImage = preset.Apply(Me.SelectedImage)
     ' Update the pictureBox with new filtered image
     Me.pictureBox.Image = Me.FilteredImage
+    ' The replaced filtered image is released, unless it is the selected image itself.
+    If previousFilteredImage IsNot Me.SelectedImage Then previousFilteredImage.Dispose()
   End Sub
 
   ' Gets the preset looking for its alias
@@ -758,7 +776,7 @@ Public Class PatientImagesControl
     ' The filtered copy sits beside the original with "_filtered" before the extension, so
     ' "scan.jpg" becomes "scan_filtered.jpg". Both loaders skip names containing "_filtered", so
     ' this naming keeps filtered copies out of the thumbnail list.
-    Return fileInfo.FullName.Replace(fileInfo.Extension, "_filtered" + fileInfo.Extension)
+    Return Path.ChangeExtension(fileInfo.FullName, Nothing) + "_filtered" + fileInfo.Extension
   End Function
 
   ' Save the filtered image

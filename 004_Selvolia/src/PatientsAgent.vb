@@ -62,7 +62,7 @@ Public Class PatientsAgent
                ' "D:\Images\1234" gives "1234".
                PatientNumber = p.ImageFolder.Substring(backslashPos + 1)
             Else
-               PatientNumber = p.ImageFolder.Substring(backslashPos + 1, dotPos - backslashPos)
+               PatientNumber = p.ImageFolder.Substring(backslashPos + 1, dotPos - backslashPos - 1)
             End If
 
             If (Not IsNumeric(PatientNumber)) Then

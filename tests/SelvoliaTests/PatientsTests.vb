@@ -157,17 +157,34 @@ Public Class PatientsTests
         AddPatient("0002", "Bob")
         Dim InfoFile As String = Path.Combine(Application.StartupPath, "PatientInfo.xml")
         Dim Agent As New PatientsAgent
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        ' A culture that reads "15." as no number.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
         Try
-            For Each Info As String() In {({"D:\Images\2", "Robert Jones", "0002"}), ({"D:\Images\15", "Carla Ruiz Diaz", "0015"})}
+            For Each Info As String() In {({"D:\Images\2", "Robert Jones", "0002"}), ({"D:\Images\15.Ruiz", "Carla Ruiz Diaz", "0015"})}
                 File.WriteAllText(InfoFile, String.Format("<PatientInfo><PatientName>{1}</PatientName><ImageFolder>{0}</ImageFolder><BirthDate>1970-01-02T00:00:00</BirthDate></PatientInfo>", Info))
                 Assert.True(ApplicationContextTests.WaitFor(Function() Not File.Exists(InfoFile)))
                 List = Application.OpenForms.OfType(Of UI.Forms.PatientsList).Single
                 Assert.Equal(Info(2), Find(Of DevExpress.XtraEditors.TextEdit)(List, "patientNumberTextEdit").Text)
             Next
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
             File.Delete(InfoFile)
         End Try
         Assert.Equal({"0002 Robert Jones 1970", "0015 Carla Ruiz Diaz 1970"}, Stored().Select(Function(p) String.Join(" ", p.PatientNumber, p.FirstName, p.LastName, p.BirthDate.Year)))
+    End Sub
+
+    <Fact>
+    Public Sub ViewingAPatientTheListDoesNotHoldChangesNoOne()
+        ShowList()
+        ' Patients another workstation adds while this list is shown.
+        AddPatient("0002", "Bob")
+        List.ViewPatient(Stored.Single.PatientID, "Robert Jones", Nothing)
+        List.Dispose()
+        ShowList()
+        AddPatient("0003", "Carl")
+        List.ViewPatient(Stored.Last.PatientID, "Carla Ruiz", Nothing)
+        Assert.Equal({"0002 Bob", "0003 Carl"}, Stored().Select(Function(p) p.PatientNumber & " " & p.FirstName))
     End Sub
 
     <Fact>
@@ -226,7 +243,12 @@ Public Class PatientsTests
         Thumbnails.Items(0).Selected = True
         Assert.True(ApplicationContextTests.WaitFor(Function() Picture.Image IsNot Nothing))
 
-        Find(Of DevExpress.XtraEditors.TrackBarControl)(Images, "brightnessTrackBar").EditValue = 20
+        Dim Brightness = Find(Of DevExpress.XtraEditors.TrackBarControl)(Images, "brightnessTrackBar")
+        Brightness.EditValue = 10
+        Dim Replaced As Image = Picture.Image
+        Brightness.EditValue = 20
+        ' The image the slider replaced is released.
+        Assert.Throws(Of ArgumentException)(Function() Replaced.Width)
         Assert.Equal(151, Level(Picture.Image))
         Click("aPresetButton", Images)
         Assert.Equal(155, Level(Picture.Image))
@@ -237,11 +259,21 @@ Public Class PatientsTests
         Click("saveButton", Images)
         Assert.Equal(155, Level(ImagesHelper.GetImageFromFile(PatientFile("x_filtered.bmp"))))
         Assert.Equal(155, Thumbnail())
-        ' A new image gets a thumbnail of its own; the saved copy and the images already shown get none.
-        Gray(50).Save(PatientFile("y.bmp"), Imaging.ImageFormat.Bmp)
+        ' A new image gets a thumbnail of its own and is shown, also when its first bytes could not
+        ' be read yet; the saved copy and the images already shown get none.
+        Dim Bytes As New MemoryStream
+        Gray(50).Save(Bytes, Imaging.ImageFormat.Bmp)
+        Using Capture As New FileStream(PatientFile("y.bmp"), FileMode.Create)
+            Capture.Write(Bytes.ToArray, 0, 10)
+            Capture.Flush()
+            Assert.True(ApplicationContextTests.WaitFor(Function() Messages.Any))
+            Capture.Write(Bytes.ToArray, 10, CInt(Bytes.Length) - 10)
+        End Using
         Assert.True(ApplicationContextTests.WaitFor(Function() Thumbnails.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "y.bmp")))
         Assert.Equal({"x.bmp", "y.bmp"}, Thumbnails.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal(50, Level(Picture.Image))
 
+        Thumbnails.Items(0).Focused = True
         Thumbnails.Items(0).Selected = True
         Click("undoButton", Images)
         Assert.False(File.Exists(PatientFile("x_filtered.bmp")))
@@ -250,7 +282,23 @@ Public Class PatientsTests
     End Sub
 
     <Fact>
-    Public Sub SaveAsCopiesTheNewestImage()
+    Public Sub ImagesTabShowsTheDetailsOfEachPatientInTurn()
+        AddPatient("0001", "Ana")
+        AddPatient("0002", "Bob")
+        Dim Patients As Database.PatientsDataTable = New PatientsTableAdapter().GetData()
+        Patients(0).BirthDate = #1/2/1970#
+        Call New PatientsTableAdapter().Update(Patients)
+        ShowList()
+        Dim Images = Find(Of PatientImagesControl)(List, "PatientImagesControl")
+        List.ViewPatientImages(Patients(0))
+        Assert.NotEqual("", Find(Of Control)(Images, "BirthDateLabel").Text)
+        List.ViewPatientImages(Patients(1))
+        Assert.Equal("Bob", Find(Of Control)(Images, "FirstNameLabel").Text)
+        Assert.Equal("", Find(Of Control)(Images, "BirthDateLabel").Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsCopiesTheNewestImageAndPrintTakesNoneOfAGonePatient()
         AddPatient("0001", "Ana")
         Gray(100).Save(PatientFile("x.bmp"), Imaging.ImageFormat.Bmp)
         ShowList()
@@ -262,6 +310,15 @@ Public Class PatientsTests
                  End Sub
         LastImage.ContextMenuStrip.Items("saveAsMenuItem").PerformClick()
         Assert.Equal(File.ReadAllBytes(PatientFile("x.bmp")), File.ReadAllBytes(Path.Combine(Folder, "copy.bmp")))
+
+        ' The patient is deleted and the images are kept: nothing of them is sent to the printer.
+        Answers.Enqueue("OK")
+        Answers.Enqueue("No")
+        Find(Of Control)(List, "gridControl").ContextMenuStrip.Items("DeleteMenuItem").PerformClick()
+        Assert.True(ApplicationContextTests.WaitFor(Function() LastImage.Image Is Nothing))
+        LastImage.ContextMenuStrip.Items("sendToPrinterMenuItem").PerformClick()
+        Application.DoEvents()
+        Assert.Equal(2, Messages.Count)
     End Sub
 
 End Class

@@ -27,7 +27,7 @@ Partial Public Class PatientsList
 #Region "Public methods"
 
     Public Sub FocusPatient(ByVal PatientID As Integer)
-        If CType(gridView.GetFocusedDataRow(), Database.PatientsRow).PatientID <> PatientID Then
+        If gridView.GetFocusedDataRow() Is Nothing OrElse CType(gridView.GetFocusedDataRow(), Database.PatientsRow).PatientID <> PatientID Then
             ' The loop does not stop at the first match, so the last matching row wins. If nothing
             ' matches, focus stays where it was.
             For i As Integer = 0 To gridView.RowCount - 1
@@ -66,11 +66,12 @@ Partial Public Class PatientsList
     End Sub
 
     ''' <summary>
-    ''' This writes the caller's name and birth date into the focused row and saves them, replacing
-    ''' the stored values.
+    ''' This writes the caller's name and birth date into the patient's row and saves them, replacing
+    ''' the stored values. A patient the list does not hold is left as it is.
     ''' </summary>
     Public Sub ViewPatient(ByVal patientID As Integer, ByVal patientName As String, ByVal birthDate As DateTime?)
         FocusPatient(patientID)
+        If GetSelectedPatient() Is Nothing OrElse GetSelectedPatient().PatientID <> patientID Then Exit Sub
         If Not String.IsNullOrEmpty(patientName) Then
             Dim spaceIndex = patientName.IndexOf(" "c)
             If spaceIndex = -1 Then
@@ -323,6 +324,8 @@ Partial Public Class PatientsList
                 Dim doc = New PrintDocument()
                 AddHandler doc.PrintPage, AddressOf printDocument_PrintPage
                 doc.Print()
+                doc.Dispose()
+                PrintImage.Dispose()
 
             Catch ex As Exception
                 MsgBox("Failed to print image: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -519,6 +522,7 @@ Partial Public Class PatientsList
                 MsgBox("Saving patient snapshot failed!" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub LoadPatientImages(patient As Database.PatientsRow)
@@ -549,6 +553,8 @@ Partial Public Class PatientsList
         snapshotPictureEdit.Image = Nothing
         lastPatientImagePictureEdit.Image = Nothing
         lblPatientImagesInfo.Text = ""
+        PatientSnapshotFileName = Nothing
+        PatientLastImageFileName = Nothing
     End Sub
 
     Private Sub CreateImagesWatcher(patient As Database.PatientsRow)
