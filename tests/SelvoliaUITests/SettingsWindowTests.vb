@@ -104,8 +104,8 @@ Public Class SettingsWindowTests
         Catch ex As Exception
             DialogFailure = ex
         End Try
-        ' A dialog its steps left open is closed, so no test waits on it.
-        If Dialog.DialogResult = DialogResult.None Then Dialog.DialogResult = DialogResult.Cancel
+        ' A dialog its steps left open, or failed in, is closed, so no test waits on it.
+        If DialogFailure IsNot Nothing OrElse Dialog.DialogResult = DialogResult.None Then Dialog.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub MessageTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles MessageTimer.Tick
@@ -266,6 +266,9 @@ Public Class SettingsWindowTests
 
                        Find(Of SpinEdit)(Dialog, "txtMinSize").Value = 101
                        Dim List As ListBox = Find(Of ListBoxControl)(Dialog, "lstFilters").Controls.OfType(Of ListBox).Single
+                       ' A double-click with no filter picked adds none.
+                       List.SelectedIndex = -1
+                       Raise(List, "OnDoubleClick", EventArgs.Empty)
                        For Index As Integer = 0 To List.Items.Count - 1
                            List.SelectedIndex = Index
                            Raise(List, "OnDoubleClick", EventArgs.Empty)

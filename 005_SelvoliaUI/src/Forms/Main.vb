@@ -587,6 +587,7 @@ Public Class Main
 
                 txtLogoWidth.Value = SelectedImage.Width
                 txtLogoHeight.Value = SelectedImage.Height
+                SelectedImage.Dispose()
                 txtLogoFileName.Text = FileBrowser.FileName
 
             Catch ex As Exception
@@ -633,6 +634,7 @@ Public Class Main
             ' Any chosen image is re-encoded as PNG and overwrites Logo.png beside the executable.
             Dim NewLogoImage As Image = ImagesHelper.GetImageFromFile(txtLogoFileName.Text)
             NewLogoImage.Save(LogoFileName, System.Drawing.Imaging.ImageFormat.Png)
+            NewLogoImage.Dispose()
 
         Catch ex As Exception
 

@@ -60,6 +60,7 @@ Public Class PresetEdit
     End Sub
 
     Private Sub lstFilters_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstFilters.DoubleClick
+        If lstFilters.SelectedItem Is Nothing Then Exit Sub
         With FiltersEditor
             .AddFilterEditor(FiltersFactory.CreateFilter(lstFilters.SelectedItem.ToString()))
         End With

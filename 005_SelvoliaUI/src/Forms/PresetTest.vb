@@ -87,7 +87,9 @@ Public Class PresetTest
 
         Try
             Dim info As FileInfo = CType(txtFileName.SelectedItem, FileInfo)
+            Dim previousImage As Image = imgBefore.Image
             imgBefore.Image = Image.FromFile(info.FullName)
+            If previousImage IsNot Nothing Then previousImage.Dispose()
 
             TestPreset()
         Catch ex As Exception
@@ -110,7 +112,9 @@ Public Class PresetTest
         dlg.Filter = "Image Files (*.BMP;*.JPG;*.PNG)|*.bmp;*.jpg;*.png|All files (*.*)|*.* "
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
+                Dim previousImage As Image = imgBefore.Image
                 imgBefore.Image = Image.FromFile(dlg.FileName)
+                If previousImage IsNot Nothing Then previousImage.Dispose()
                 Application.DoEvents()
                 TestPreset()
             Catch ex As Exception
@@ -145,7 +149,9 @@ Public Class PresetTest
             Me.Cursor = Cursors.WaitCursor
             ' The Finally restores the cursor even if Apply throws.
             Try
+                Dim previousImage As Image = imgAfter.Image
                 imgAfter.Image = Preset.Apply(imgBefore.Image)
+                If previousImage IsNot Nothing Then previousImage.Dispose()
             Finally
                 Me.Cursor = Cursors.Default
             End Try

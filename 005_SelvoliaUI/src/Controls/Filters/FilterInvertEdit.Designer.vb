@@ -33,9 +33,9 @@ Partial Class FilterInvertEdit
         Me.txtFilterButtons.Properties.Appearance.BackColor = System.Drawing.Color.WhiteSmoke
         Me.txtFilterButtons.Properties.Appearance.Options.UseBackColor = True
         '
-        'FilterAntialiasEdit
+        'FilterInvertEdit
         '
-        Me.Name = "FilterAntialiasEdit"
+        Me.Name = "FilterInvertEdit"
         CType(Me.txtFilterButtons.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
