@@ -195,6 +195,7 @@ Public Class ImageProcessor
         Finally
             Rgb.UnlockBits(Data)
         End Try
+        Bitmap.Dispose()
         Bitmap = Rgb
     End Sub
 

@@ -90,7 +90,9 @@ Public Class Preset
         Dim ImageProcessor As New Selvolia.ImageProcessor
 
         ' The filters work on a clone, so the caller's image is left unchanged.
-        ImageProcessor.Bitmap = New Bitmap(DirectCast(Image.Clone, Image))
+        Dim Clone As Image = DirectCast(Image.Clone, Image)
+        ImageProcessor.Bitmap = New Bitmap(Clone)
+        Clone.Dispose()
         ImageProcessor.ProcessingMode = ImageProcessor.ProcessingModeEnum.Unknown
         For Each Filter As FilterBase In Filters
             Filter.Apply(ImageProcessor)
