@@ -1,4 +1,3 @@
-using System.Resources;
 namespace DevExpress.UserSkins
 {
 	public class DorvaFenSkins
@@ -8,15 +7,16 @@ namespace DevExpress.UserSkins
 		}
 
 		public string[] SkinInfo1
-		{ get
-        {
-			// Each call builds a new array: index 0 display name, index 1 resource prefix.
-			string[] skinInfo = new string[2];
-			skinInfo[0] = "Default";
-			// Trailing dot is kept so asset names append directly after it.
-			skinInfo[1] = "default.";
-			return skinInfo;
-        }
-        }
+		{
+			get
+			{
+				// Each call builds a new array: index 0 display name, index 1 resource prefix.
+				string[] skinInfo = new string[2];
+				skinInfo[0] = "Default";
+				// Trailing dot is kept so asset names append directly after it.
+				skinInfo[1] = "default.";
+				return skinInfo;
+			}
+		}
 	}
 }
