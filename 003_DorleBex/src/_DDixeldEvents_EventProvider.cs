@@ -4,11 +4,11 @@ namespace DorleBex {
     
     internal sealed partial class _DDixeldEvents_EventProvider : _DDixeldEvents_Event, IDisposable {
         
-        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer @m_ConnectionPointContainer;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
         
-        private System.Collections.ArrayList @m_aEventSinkHelpers;
+        private System.Collections.ArrayList m_aEventSinkHelpers;
         
-        private System.Runtime.InteropServices.ComTypes.IConnectionPoint @m_ConnectionPoint;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         
         /// <summary>
         /// Looks up the event connection point by its interface GUID and starts an empty helper
@@ -16,26 +16,10 @@ namespace DorleBex {
         /// released the connection.
         /// </summary>
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint @connectionPoint = null;
-            System.Guid @tmpguid = new System.Guid((byte[])(new byte[]{
-                        173, 
-                        40, 
-                        2, 
-                        78, 
-                        93, 
-                        62, 
-                        209, 
-                        17, 
-                        176, 
-                        178, 
-                        0, 
-                        96, 
-                        82, 
-                        2, 
-                        78, 
-                        7}));
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpguid, out connectionPoint);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)(connectionPoint);
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid eventsGuid = typeof(DorleBex._DDixeldEvents).GUID;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
@@ -50,13 +34,13 @@ namespace DorleBex {
                     }
                     // Each subscription gets its own sink and its own Advise cookie. Adding the
                     // same delegate twice therefore registers two listeners.
-                    DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper = new DorleBex._DDixeldEvents_SinkHelper();
-                    int @cookie = 0;
-                    this.m_ConnectionPoint.Advise(((DorleBex._DDixeldEvents_SinkHelper)(@__eventSinkHelper)), out @cookie);
+                    DorleBex._DDixeldEvents_SinkHelper sinkHelper = new DorleBex._DDixeldEvents_SinkHelper();
+                    int cookie = 0;
+                    this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     // The cookie is kept so that remove can Unadvise exactly this sink.
-                    @__eventSinkHelper.m_dwCookie = @cookie;
-                    @__eventSinkHelper.m_ImageExistDelegate = value;
-                    this.m_aEventSinkHelpers.Add(@__eventSinkHelper);
+                    sinkHelper.m_dwCookie = cookie;
+                    sinkHelper.m_ImageExistDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally {
                     System.Threading.Monitor.Exit(this);
@@ -70,15 +54,15 @@ namespace DorleBex {
                         // The count is taken before RemoveAt. It counts the helpers of both events
                         // together.
                         int helperCount = this.m_aEventSinkHelpers.Count;
-                        for (int @index = 0; (@index < helperCount); @index = (@index + 1)) {
-                            DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper = ((DorleBex._DDixeldEvents_SinkHelper)(this.m_aEventSinkHelpers[@index]));
+                        for (int index = 0; (index < helperCount); index = (index + 1)) {
+                            DorleBex._DDixeldEvents_SinkHelper sinkHelper = ((DorleBex._DDixeldEvents_SinkHelper)(this.m_aEventSinkHelpers[index]));
                             // Only the first helper whose delegate equals the one being removed is
                             // dropped. A delegate that was never added matches nothing and changes
                             // nothing.
-                            if (((@__eventSinkHelper.m_ImageExistDelegate != null) 
-                                        && @__eventSinkHelper.m_ImageExistDelegate.Equals(value))) {
-                                this.m_aEventSinkHelpers.RemoveAt(@index);
-                                this.m_ConnectionPoint.Unadvise(@__eventSinkHelper.m_dwCookie);
+                            if (((sinkHelper.m_ImageExistDelegate != null) 
+                                        && sinkHelper.m_ImageExistDelegate.Equals(value))) {
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                                 // If other helpers were present (for example a count of 3 leaves
                                 // 2), the connection stays open. Breaking also stops the loop from
                                 // reading past the shortened list.
@@ -109,12 +93,12 @@ namespace DorleBex {
                     if ((this.m_ConnectionPoint == null)) {
                         this.Init();
                     }
-                    DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper = new DorleBex._DDixeldEvents_SinkHelper();
-                    int @cookie = 0;
-                    this.m_ConnectionPoint.Advise(((DorleBex._DDixeldEvents_SinkHelper)(@__eventSinkHelper)), out @cookie);
-                    @__eventSinkHelper.m_dwCookie = @cookie;
-                    @__eventSinkHelper.m_DixleStatusDelegate = value;
-                    this.m_aEventSinkHelpers.Add(@__eventSinkHelper);
+                    DorleBex._DDixeldEvents_SinkHelper sinkHelper = new DorleBex._DDixeldEvents_SinkHelper();
+                    int cookie = 0;
+                    this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                    sinkHelper.m_dwCookie = cookie;
+                    sinkHelper.m_DixleStatusDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally {
                     System.Threading.Monitor.Exit(this);
@@ -125,12 +109,12 @@ namespace DorleBex {
                 try {
                     if ((this.m_aEventSinkHelpers != null)) {
                         int helperCount = this.m_aEventSinkHelpers.Count;
-                        for (int @index = 0; (@index < helperCount); @index = (@index + 1)) {
-                            DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper = ((DorleBex._DDixeldEvents_SinkHelper)(this.m_aEventSinkHelpers[@index]));
-                            if (((@__eventSinkHelper.m_DixleStatusDelegate != null) 
-                                        && @__eventSinkHelper.m_DixleStatusDelegate.Equals(value))) {
-                                this.m_aEventSinkHelpers.RemoveAt(@index);
-                                this.m_ConnectionPoint.Unadvise(@__eventSinkHelper.m_dwCookie);
+                        for (int index = 0; (index < helperCount); index = (index + 1)) {
+                            DorleBex._DDixeldEvents_SinkHelper sinkHelper = ((DorleBex._DDixeldEvents_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                            if (((sinkHelper.m_DixleStatusDelegate != null) 
+                                        && sinkHelper.m_DixleStatusDelegate.Equals(value))) {
+                                this.m_aEventSinkHelpers.RemoveAt(index);
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                                 if ((helperCount > 1)) {
                                     break;
                                 }
@@ -159,13 +143,13 @@ namespace DorleBex {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((this.m_ConnectionPoint != null)) {
-                    foreach (DorleBex._DDixeldEvents_SinkHelper @__eventSinkHelper in this.m_aEventSinkHelpers) {
-                        this.m_ConnectionPoint.Unadvise(@__eventSinkHelper.m_dwCookie);
+                    foreach (DorleBex._DDixeldEvents_SinkHelper sinkHelper in this.m_aEventSinkHelpers) {
+                        this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                     }
-                    System.Runtime.InteropServices.ComTypes.IConnectionPoint @connectionPoint = this.m_ConnectionPoint;
+                    System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = this.m_ConnectionPoint;
                     this.m_ConnectionPoint = null;
                     this.m_aEventSinkHelpers = null;
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(@connectionPoint);
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(connectionPoint);
                 }
             }
             catch (System.Exception) {
