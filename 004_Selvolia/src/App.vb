@@ -6,12 +6,12 @@ Public Module App
 
 	<STAThread()>
 	Public Sub Main()
-		Dim defIni As Boolean = False
-		' defIni becomes True only if this process created the named mutex, so a second running
+		Dim createdNew As Boolean = False
+		' createdNew becomes True only if this process created the named mutex, so a second running
 		' copy exits without showing anything.
-		Dim mut As New System.Threading.Mutex(True, "MFI", defIni)
+		Dim mut As New System.Threading.Mutex(True, "MFI", createdNew)
 
-		If defIni Then
+		If createdNew Then
 			Try
 				Context = New ApplicationContext
 				Context.Login()
