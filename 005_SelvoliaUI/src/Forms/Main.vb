@@ -39,7 +39,7 @@ Public Class Main
 
 #Region " Folder selection "
 
-    Private Sub txtSourceFolder_ButtonClick(ByVal sender As System.Object, _
+    Private Sub txtInputFolder_ButtonClick(ByVal sender As System.Object, _
         ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) _
         Handles txtInputFolder.ButtonClick
 
@@ -55,7 +55,7 @@ Public Class Main
         FolderBrowser = Nothing
 
     End Sub
-    Private Sub txtTargetFolder_ButtonClick(ByVal sender As System.Object, _
+    Private Sub txtOutputFolder_ButtonClick(ByVal sender As System.Object, _
         ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) _
         Handles txtOutputFolder.ButtonClick
 
@@ -237,9 +237,9 @@ Public Class Main
         ' selection of it is cancelled, so the tab is out of reach for normal users.
         If e.Page Is tabConversion Then
 
-            Dim SpeedupModifiers As Keys = Keys.Alt Or Keys.Control Or Keys.Shift
+            Dim RequiredModifiers As Keys = Keys.Alt Or Keys.Control Or Keys.Shift
 
-            If (Control.ModifierKeys And SpeedupModifiers) <> SpeedupModifiers Then
+            If (Control.ModifierKeys And RequiredModifiers) <> RequiredModifiers Then
 
                 e.Cancel = True
 
@@ -498,11 +498,11 @@ Public Class Main
     Private Sub NewPreset()
 
         ' Nothing comes back when there is no preset to add.
-        Dim SelectedPreset As Preset = PresetEdit.ShowAdd(App.Configuration.Presets)
+        Dim AddedPreset As Preset = PresetEdit.ShowAdd(App.Configuration.Presets)
 
-        If Not SelectedPreset Is Nothing Then
+        If Not AddedPreset Is Nothing Then
 
-            App.Configuration.Presets.Add(SelectedPreset)
+            App.Configuration.Presets.Add(AddedPreset)
 
             GridPresets.RefreshDataSource()
 

@@ -187,14 +187,14 @@ Public Class PresetTest
 
     Private Sub SetPictureBoxSizeMode(ByVal PictureBox As PictureBox, ByVal SizeMode As PictureBoxSizeMode)
         Static anchorToTopLeft As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Left
-        Static anchorToAllButBottomRight As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        Static anchorToAllSides As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 
         ' AutoSize pins the box to the top-left so the pane scrolls over the full image; other
         ' modes anchor all four edges so the box follows the pane.
         If SizeMode = PictureBoxSizeMode.AutoSize Then
             PictureBox.Anchor = anchorToTopLeft
         Else
-            PictureBox.Anchor = anchorToAllButBottomRight
+            PictureBox.Anchor = anchorToAllSides
         End If
 
         PictureBox.SizeMode = SizeMode

@@ -159,9 +159,9 @@ Public Class FiltersEdit
             ' Unsharp Mask Filter
         ElseIf TypeOf Filter Is Selvolia.Filters.UnsharpMaskIIRFilter Then
             Return New FilterUnsharpMaskIIREdit(Me, CType(Filter, Selvolia.Filters.UnsharpMaskIIRFilter))
+            ' Place Ruler Filter
         ElseIf TypeOf Filter Is Selvolia.Filters.PlaceRulerFilter Then
             Return New PlaceRulerEdit(Me, CType(Filter, Selvolia.Filters.PlaceRulerFilter))
-            ' Place Ruler Filter
         End If
         Return Nothing
     End Function
